@@ -96,11 +96,14 @@ Module U
         End Select
     End Function
 
-    ''' <summary>The kind of a value for the data writers: "int", "real" or "string".</summary>
+    ''' <summary>
+    ''' The kind of a value for the data writers: "int", "real" or "string", which they quote. A
+    ''' NUMERIC column may hold text such as a date, so its values are strings.
+    ''' </summary>
     Public Function CDADI(ByVal dataType As String) As String
         Select Case CDATC(dataType)
             Case "INTEGER" : Return "int"
-            Case "REAL", "NUMERIC" : Return "real"
+            Case "REAL" : Return "real"
             Case Else : Return "string"
         End Select
     End Function

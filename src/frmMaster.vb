@@ -422,10 +422,9 @@ Public Class frmMaster
     Public Sub CreateDataObjectClasses()
         For Each t As String In arrTablesToCreate
             Dim sb As New Text.StringBuilder
-            ' Every ";" and every occurrence of "package" is removed before the declaration is
-            ' rebuilt. For example, "package com.example.mydb;" becomes "package
-            ' com.example.mydb;". The word is also stripped from inside a segment name.
-            Dim packageNameDeclaration As String = "package " & packageName.ToString.Replace(";", "").Replace("package", "").ToLower & ";"
+            ' Every ";" and a leading "package " are removed before the declaration is rebuilt. For
+            ' example, "package com.example.mydb;" becomes "package com.example.mydb;".
+            Dim packageNameDeclaration As String = "package " & Regex.Replace(packageName.ToString.Replace(";", ""), "^package\s+", "").ToLower & ";"
 
             sb.AppendLine(GetClassdetailsComment("cls_" & t))
             sb.AppendLine(packageNameDeclaration)
@@ -448,8 +447,8 @@ Public Class frmMaster
                         If drColumn("TABLE_NAME") = t Then
                             ' Constants are emitted by key count. With one key, only the
                             ' PK-and-unique column gets a constant, named <TABLE>_ID. With several
-                            ' keys, every PK column gets one. Non-key, non-unique columns always
-                            ' get one, and unique non-key columns never do.
+                            ' keys, every PK column gets one. Non-key columns, unique or not, always
+                            ' get one.
                             Select Case PK_COUNT
                                 Case 0
                                 Case 1
@@ -466,7 +465,7 @@ Public Class frmMaster
                                         sb.AppendLine(JK("public") & "  static final String " & t.ToUpper & "_" & drColumn("COLUMN_NAME").ToString.ToUpper & " = <SQ>" & drColumn("COLUMN_NAME").ToString & "<SQ>;")
                                     End If
                             End Select
-                            If drColumn("PRIMARY_KEY") = False AndAlso drColumn("UNIQUE") = False Then
+                            If drColumn("PRIMARY_KEY") = False Then
                                 sb.AppendLine(JK("public") & "  static final String " & t.ToUpper & "_" & drColumn("COLUMN_NAME").ToString.ToUpper & " = <SQ>" & drColumn("COLUMN_NAME").ToString & "<SQ>;")
                             End If
                         End If
@@ -504,7 +503,7 @@ Public Class frmMaster
                                         sb.AppendLine(PD(1) & JK("private") & " " & CDADCL(drColumn("DATA_TYPE").ToString) & " " & drColumn("COLUMN_NAME").ToString & ";")
                                     End If
                             End Select
-                            If drColumn("PRIMARY_KEY") = False AndAlso drColumn("UNIQUE") = False Then
+                            If drColumn("PRIMARY_KEY") = False Then
                                 sb.AppendLine(PD(1) & JK("private") & " " & CDADCL(drColumn("DATA_TYPE").ToString) & " " & drColumn("COLUMN_NAME").ToString & ";")
                             End If
                         End If
@@ -562,6 +561,7 @@ Public Class frmMaster
         lbxProgress.Items.Clear()
 
         dgvUserTableColumns.DataSource = Nothing
+        dtPrimaryKeysCount.Rows.Clear()
         arrtablesWithoutUniqueWithPK.Clear()
         arrtablesWithUniquePK.Clear()
         arrUserTableList.Clear()

@@ -61,8 +61,8 @@ Module modBatchInsert
     End Function
 
     ''' <summary>
-    ''' Reads every row of one table. Only files with the exact extension ".db" are read; any other
-    ''' extension returns an empty table. Exceptions are swallowed, so a failed read can come back
+    ''' Reads every row of one table from a file with any of the four SQLite extensions that connect
+    ''' opens; any other extension returns an empty table. Exceptions are swallowed, so a failed read can come back
     ''' empty, and callers then skip the table as having no data.
     ''' </summary>
     Public Function GetdtData(ByVal tblName As String) As DataTable
@@ -74,7 +74,7 @@ Module modBatchInsert
         Dim dt As New DataTable()
 
         Select Case U.dbExtn
-            Case ".db"
+            Case ".db", ".db3", ".sqlite", ".sqlite3"
 
                 U.dbFactory = DbProviderFactories.GetFactory("System.Data.SQLite")
                 U.dbConnection = U.dbFactory.CreateConnection()
@@ -166,27 +166,27 @@ Module modBatchInsert
                                 Dim aData As String = String.Empty
                                 ' DBNull.ToString() gives "", and VB's = treats Nothing as "", so
                                 ' both NULL and empty-string values are emitted as null.
-                                If dr.Item(dr2("COLUMN_NAME")).ToString() = Nothing Then
+                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then
                                     aData = "<null>"
                                 Else
                                     Select Case aType.ToLower
-                                        Case "integer"
-                                            aData = dr.Item(dr2("COLUMN_NAME")).ToString()
+                                        Case "int"
+                                            aData = dr.Item(dr2("ORDINAL_POSITION")).ToString()
                                         Case "string"
                                             ' Double quotes in the value become single quotes and
                                             ' backslashes are dropped, so the value cannot end the
                                             ' Java string literal early.
-                                            aData = "<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
+                                            aData = "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
                                         Case "real"
-                                            aData = dr.Item(dr2("COLUMN_NAME")).ToString()
+                                            aData = dr.Item(dr2("ORDINAL_POSITION")).ToString()
                                         Case Else
-                                            aData = "<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
+                                            aData = "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
                                     End Select
 
-                                    ' Unique columns are referenced without an underscore between
-                                    ' table and column, e.g. table item, column id gives
-                                    ' cls_item.ITEMID; other columns give cls_item.ITEM_ID.
-                                    If dr2("UNIQUE") = True Then
+                                    ' As in the helper's insert method, a column named _id is
+                                    ' referenced without another underscore, e.g. table item gives
+                                    ' cls_item.ITEM_ID; other columns give cls_item.ITEM_NAME.
+                                    If dr2("COLUMN_NAME").ToString.ToLower = "_id" Then
                                         sbFinal.AppendLine(U.PD(2) & "cv.put(cls_" & tbl & "." & tbl.ToUpper & dr2("COLUMN_NAME").ToString.ToUpper & "," & aData & ");")
                                     Else
                                         sbFinal.AppendLine(U.PD(2) & "cv.put(cls_" & tbl & "." & tbl.ToUpper & "_" & dr2("COLUMN_NAME").ToString.ToUpper & "," & aData & ");")
@@ -275,16 +275,16 @@ Module modBatchInsert
                                     ' Values typed int or real are written unquoted; every other
                                     ' type is written as a quoted string.
                                     Case "int"
-                                        strInsert = strInsert & dr.Item(dr2("COLUMN_NAME")).ToString() & ","
+                                        strInsert = strInsert & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ","
                                     Case "string"
                                         ' Embedded double quotes are doubled inside the
                                         ' double-quoted SQL literal, e.g. say "hi" becomes "say
                                         ' ""hi""".
-                                        strInsert = strInsert & "<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString().Replace(Chr(34), Chr(34) & Chr(34)) & "<SQ>,"
+                                        strInsert = strInsert & "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), Chr(34) & Chr(34)) & "<SQ>,"
                                     Case "real"
-                                        strInsert = strInsert & dr.Item(dr2("COLUMN_NAME")).ToString() & ","
+                                        strInsert = strInsert & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ","
                                     Case Else
-                                        strInsert = strInsert & "<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString().Replace(Chr(34), Chr(34) & Chr(34)) & "<SQ>,"
+                                        strInsert = strInsert & "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), Chr(34) & Chr(34)) & "<SQ>,"
                                 End Select
                             End If
                         End If
@@ -390,13 +390,13 @@ Module modBatchInsert
                                 Dim aData As String = String.Empty
                                 Select Case aType.ToLower
                                     Case "int"
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindLong(" & rowNumber & "," & dr.Item(dr2("COLUMN_NAME")).ToString() & ");")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindLong(" & rowNumber & "," & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ");")
                                     Case "string"
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString() & "<SQ>);")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString() & "<SQ>);")
                                     Case "real"
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindDouble(" & rowNumber & "," & dr.Item(dr2("COLUMN_NAME")).ToString() & ");")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindDouble(" & rowNumber & "," & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ");")
                                     Case Else
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("COLUMN_NAME")).ToString() & "<SQ>);")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString() & "<SQ>);")
                                 End Select
                             End If
                         End If

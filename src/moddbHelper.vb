@@ -1,10 +1,12 @@
 Module moddbHelper
 
     ''' <summary>
-    ''' Module fields are initialised once, not on each call. A later change to
-    ''' U.dbNameWithoutExtension is not picked up by these two names.
+    ''' dbHelperName follows U.dbNameWithoutExtension. dbName is initialised once, so a later
+    ''' change to U.dbNameWithoutExtension is not picked up by it.
     ''' </summary>
-    Public dbHelperName As String = U.dbNameWithoutExtension & "_DataBaseHelper"
+    Public Function dbHelperName() As String
+        Return U.dbNameWithoutExtension & "_DataBaseHelper"
+    End Function
     Public dbName As String = U.dbNameWithoutExtension & "db"
 
     ''' <summary>
@@ -43,7 +45,7 @@ Module moddbHelper
         ' The file name must equal the public class name, or the Java compiler rejects the file.
         Dim filePath As String = IO.Path.Combine(U.filesLocation, dbHelperName & ".java")
         U.WriteFile(filedataStr.ToString, filePath)
-        frmMaster.UpdateProgress("Created cls_" & dbHelperName & ".java")
+        frmMaster.UpdateProgress("Created " & dbHelperName & ".java")
     End Sub
 
     Function CreateHeaderOfDataBasehelper() As String
@@ -52,10 +54,9 @@ Module moddbHelper
         sb.AppendLine("")
         ' The usage comment goes ahead of the package line, where Java allows comments.
         sb.Append(HowtoCalldbHelper)
-        ' Both ";" and "package" are removed first, so "com.example.app" and "package
-        ' com.example.app;" both give one declaration. The second gives "package
-        ' com.example.app;", where the extra space is harmless in Java.
-        Dim PackageStr As String = "package " & U.packageName.ToString.Replace(";", "").Replace("package", "") & ";"
+        ' ";" and a leading "package " are removed first, so "com.example.app" and "package
+        ' com.example.app;" both give one declaration.
+        Dim PackageStr As String = "package " & Regex.Replace(U.packageName.ToString.Replace(";", ""), "^package\s+", "") & ";"
         sb.AppendLine(PackageStr)
         sb.AppendLine("")
         sb.AppendLine("")
@@ -101,7 +102,7 @@ Module moddbHelper
                 primareKeyStr = IIf(rowField.Item("PRIMARY_KEY") = True, " PRIMARY KEY", "")
                 autoincrementstr = IIf(rowField.Item("AUTOINCREMENT") = True, " AUTOINCREMENT", "")
                 uniqueStr = IIf(rowField.Item("UNIQUE") = True, " UNIQUE", "")
-                defaultvalueStr = IIf(rowField.Item("COLUMN_DEFAULT").ToString <> String.Empty, " " & rowField.Item("COLUMN_DEFAULT").ToString, "")
+                defaultvalueStr = IIf(rowField.Item("COLUMN_DEFAULT").ToString <> String.Empty, " DEFAULT " & rowField.Item("COLUMN_DEFAULT").ToString, "")
                 ' The separator is added only when at least one modifier follows the data type.
                 ' The modifiers already start with a space, so the double space this leaves is
                 ' collapsed below.
@@ -142,7 +143,7 @@ Module moddbHelper
                     Dim nullstr As String = IIf(rowField.Item("IS_NULLABLE") = True, "", " NOT NULL")
                     Dim autoincrementstr As String = IIf(rowField.Item("AUTOINCREMENT") = True, " AUTOINCREMENT", "")
                     Dim uniqueStr As String = IIf(rowField.Item("UNIQUE") = True, " UNIQUE", "")
-                    Dim defaultvalueStr As String = IIf(rowField.Item("COLUMN_DEFAULT").ToString <> String.Empty, " " & rowField.Item("COLUMN_DEFAULT").ToString, "")
+                    Dim defaultvalueStr As String = IIf(rowField.Item("COLUMN_DEFAULT").ToString <> String.Empty, " DEFAULT " & rowField.Item("COLUMN_DEFAULT").ToString, "")
                     Dim emptySpace As String = IIf((nullstr.Length + autoincrementstr.Length + uniqueStr.Length) = 0, "", " ")
 
                     Dim colName As String = IIf(rowField.Item("PRIMARY_KEY") = True AndAlso rowField.Item("UNIQUE") = True, "cls_" & nextTable & "." & nextTable.ToUpper & "_ID", "cls_" & nextTable & "." & nextTable.ToUpper & "_" & rowField.Item("COLUMN_NAME").ToString.ToUpper)
@@ -170,8 +171,6 @@ Module moddbHelper
                         hasPrimaryKey = True
                         PrimaryKeyString = PrimaryKeyString & "+  cls_" & nextTable & "." & nextTable.ToUpper & "_" & rowField.Item("COLUMN_NAME").ToString.ToUpper & " + <SQ> ,<SQ>" & vbCrLf
 
-                    ElseIf rowField.Item("PRIMARY_KEY") = False AndAlso rowField.Item("UNIQUE") = False Then
-                        hasPrimaryKey = False
                     End If
                 End If
             Next
@@ -179,9 +178,10 @@ Module moddbHelper
             If hasPrimaryKey = True Then
                 ' Each key entry ends with " + <SQ> ,<SQ>" and a line break, 15 characters in all,
                 ' so cutting 15 removes only the separator after the last key column. With keys A
-                ' and B the clause reads A, then " ,", then B.
+                ' and B the clause reads A, then " ,", then B. It closes its own parenthesis and the
+                ' table's.
                 PrimaryKeyString = PrimaryKeyString.Substring(0, PrimaryKeyString.Length - 15)
-                sb.AppendLine("+ <SQ> PRIMARY KEY ( <SQ> + " & PrimaryKeyString & vbCrLf & "+ <SQ>);<SQ>;")
+                sb.AppendLine("+ <SQ> PRIMARY KEY ( <SQ> + " & PrimaryKeyString & vbCrLf & "+ <SQ>));<SQ>;")
 
             Else
                 PrimaryKeyString = PrimaryKeyString.Substring(0, PrimaryKeyString.Length - 15)
@@ -225,10 +225,10 @@ Module moddbHelper
         sb.AppendLine(U.PD(1) & " " & U.JK("public") & "  void onCreate(SQLiteDatabase db) ")
         sb.AppendLine(U.PD(1) & "{")
 
-        ' Every table in U.arrUserTableList needs a CREATE_TBL_ constant from
-        ' CreateCreateTableSQL. That means it must be in one of its two lists, or the generated
-        ' Java will not compile.
+        ' Only a table in one of CreateCreateTableSQL's two lists has a CREATE_TBL_ constant; a
+        ' table without a primary key is left out here and below.
         For Each nextTable As String In U.arrUserTableList
+            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
             sb.AppendLine(U.PD(3) & "db.execSQL(CREATE_TBL_" & nextTable.ToUpper & ");")
         Next
 
@@ -249,6 +249,7 @@ Module moddbHelper
         ' device. Every table is dropped and onCreate rebuilds them empty, so stored rows are lost
         ' on each version increase.
         For Each table_name As String In U.arrUserTableList
+            If Not U.arrtablesWithUniquePK.Contains(table_name) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(table_name) Then Continue For
 
             sb.AppendLine(U.PD(2) & "db.execSQL(getDropTableSQL(cls_" & table_name & ".TBL_" & table_name.ToString.ToUpper & "));")
         Next
@@ -261,6 +262,7 @@ Module moddbHelper
     Function CreateDataInsertStatements() As String
         Dim sb As New Text.StringBuilder
         For Each nextTable As String In U.arrUserTableList
+            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 1, "Insert SQL statement for " & nextTable))
             sb.AppendLine(U.PD(1) & " " & U.JK("public") & "  boolean insert_" & nextTable.ToUpper & "(cls_" & nextTable & " c_" & nextTable & ")")
             sb.AppendLine(U.PD(1) & "{")
@@ -315,6 +317,7 @@ Module moddbHelper
         sb.AppendLine("*/")
 
         For Each nextTable As String In U.arrUserTableList
+            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 2, "Method to " & U.JK("Return") & " a cursor object with selected rows from " & nextTable & "|How to use from MainActivity|===============|" & dbHelperName & " dbh;|dbh = " & U.JK("new") & " " & dbHelperName & "(MainActivity.this);|Cursor c = dbh.getSelectedData_From_" & nextTable & "();"))
             sb.AppendLine(U.CB(1, 1, "Method to get selected data from table " & nextTable))
             sb.AppendLine(U.PD(1) & U.JK("Public") & " Cursor getSelectedData_From_" & nextTable.ToUpper & "() {")
@@ -338,6 +341,7 @@ Module moddbHelper
         Dim sb As New Text.StringBuilder
 
         For Each nextTable As String In U.arrUserTableList
+            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 2, "Method to " & U.JK("return") & " a class object with data from a selected table|How to use from MainActivity|============|" & dbHelperName & " dbh;|dbh = " & U.JK("new") & " " & dbHelperName & "(MainActivity.this);|"))
             Dim PrimaryKeyShortString As String = String.Empty
             For Each rowField As DataRow In U.dtFinalColumnSchema.Rows
@@ -454,7 +458,7 @@ Module moddbHelper
                 If rowField.Item("TABLE_NAME") = nextTable Then
                     If rowField.Item("PRIMARY_KEY") = True Then
                         ' If YOU Are Looking For Any Specific Column Values, Use Unique Column Only As The Primary Key.
-                        whereStr = whereStr & rowField.Item("COLUMN_NAME").ToString & " = ?,"
+                        whereStr = whereStr & rowField.Item("COLUMN_NAME").ToString & " = ? AND "
                         ' The key values come from the old object, so they match the row as
                         ' currently stored.
                         valueStr = valueStr & "String.valueOf(c_old_" & nextTable & ".Get" & rowField.Item("COLUMN_NAME").ToString & "()),"
@@ -462,8 +466,8 @@ Module moddbHelper
                 End If
             Next
             ' The same precondition applies: at least one PRIMARY_KEY column must exist for this
-            ' table.
-            sb.AppendLine(U.PD(2) & "String strWhere = <SQ>" & whereStr.Substring(0, whereStr.Length - 1) & "<SQ>;")
+            ' table. The Substring drops the trailing " AND ".
+            sb.AppendLine(U.PD(2) & "String strWhere = <SQ>" & whereStr.Substring(0, whereStr.Length - 5) & "<SQ>;")
             sb.AppendLine(U.PD(2) & "String[] strValues = " & U.JK("New") & " String[] {" & valueStr.Substring(0, valueStr.Length - 1) & "};")
             sb.Append(vbCrLf & U.PD(1) & U.JK("Return") & " db.update(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", cv, strWhere, strValues);")
             sb.AppendLine(U.PD(1) & "}")
@@ -515,9 +519,9 @@ Module moddbHelper
             Dim strString1 As String = "String[] strValues = " & U.JK("New") & "  String[]"
             For Each rowField As DataRow In U.dtFinalColumnSchema.Rows
                 If rowField.Item("TABLE_NAME") = nextTable Then
-                    ' The column at ORDINAL_POSITION 1 is used as the delete key, as the comment
-                    ' written above this method tells the app developer.
-                    If rowField.Item("TABLE_NAME") = nextTable And rowField.Item("ORDINAL_POSITION") = 1 Then
+                    ' The first column, at ORDINAL_POSITION 0, is used as the delete key, as the
+                    ' comment written above this method tells the app developer.
+                    If rowField.Item("TABLE_NAME") = nextTable And rowField.Item("ORDINAL_POSITION") = 0 Then
                         strString = strString & "<SQ>" & rowField.Item("COLUMN_NAME").ToString & " = ? <SQ>;"
                         strString1 = strString1 & "{String.valueOf(c_" & nextTable & ".Get" & rowField.Item("COLUMN_NAME").ToString & "())};"
                     End If
