@@ -1,0 +1,63 @@
+''' <summary>Connecting again, other databases, and the data files.</summary>
+Public Class ExportTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub AllSQLiteExtensionsGiveTheirData()
+        Form.chkIncludeData.Checked = True
+        Form.rdoSQLFile.Checked = True
+        CreateFiles(MakeDb("shop.sqlite3", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)", "INSERT INTO Item VALUES(1, 'pen')"))
+        Assert.Equal("    INSERT INTO Item(_ID,label) VALUES (1,""pen"");", Written("dbData_AsSQL_Item.txt").TrimEnd)
+    End Sub
+
+    <Fact>
+    Public Sub ContentValuesNameUniqueColumnsAndKeepIntegersBare()
+        Form.chkIncludeData.Checked = True
+        CreateFiles(MakeDb("bank.db", "CREATE TABLE Account(_id INTEGER PRIMARY KEY AUTOINCREMENT, username TEXT NOT NULL UNIQUE, pin INTEGER)",
+                           "INSERT INTO Account(username, pin) VALUES('bob', 1234)"))
+        Dim data As String = Written("dbData_AsCV_Account.java")
+        Assert.Contains("cv.put(cls_Account.ACCOUNT_USERNAME,""bob"");", data)
+        Assert.Contains("cv.put(cls_Account.ACCOUNT_PIN,1234);", data)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectingAgainCountsEachTableOnce()
+        Dim file As String = MakeDb("shop.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)")
+        SignIn()
+        ChooseDatabase(file)
+        Form.btnConnect.PerformClick()
+        Form.btnConnect.PerformClick()
+        Assert.Equal(1, Form.dgvPrimaryColumnsCount.Rows.Count)
+        Form.btnCreateFiles.PerformClick()
+        Dim cls As String = Written("cls_Item.java")
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(cls, "ITEM_ID").Count)
+    End Sub
+
+    <Fact>
+    Public Sub HelperNameFollowsTheDatabaseChosen()
+        CreateFiles(MakeDb("shop.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)"))
+        CreateFiles(MakeDb("school.db", "CREATE TABLE Pupil(_id INTEGER PRIMARY KEY, name TEXT)"))
+        Dim helper As String = Written("school_DataBaseHelper.java")
+        Assert.Contains("public class school_DataBaseHelper extends", helper)
+        Assert.Contains("public  school_DataBaseHelper(Context context)", helper)
+        Assert.DoesNotContain("shop", helper)
+        Assert.Contains("Created school_DataBaseHelper.java", Progress())
+    End Sub
+
+    <Fact>
+    Public Sub OnlyALeadingPackageWordIsDropped()
+        Dim file As String = MakeDb("mypackages.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)")
+        CreateFiles(file)
+        Assert.Equal("com.example.mypackages", Form.lblPackageName.Text)
+        Assert.Contains("package com.example.mypackages;", Written("mypackages_DataBaseHelper.java"))
+        Assert.Contains("package com.example.mypackages;", Written("cls_Item.java"))
+        Answering(Sub(d)
+                      Dim dialog As frmPackageName = d
+                      dialog.txtPackageName.Text = "package com.packaged.app;"
+                      dialog.btnOK.PerformClick()
+                  End Sub, Sub() Form.btnPackageName.PerformClick())
+        Form.btnCreateFiles.PerformClick()
+        Assert.Contains("package com.packaged.app;", Written("mypackages_DataBaseHelper.java"))
+        Assert.Contains("package com.packaged.app;", Written("cls_Item.java"))
+    End Sub
+End Class
