@@ -61,9 +61,9 @@ Module modBatchInsert
     End Function
 
     ''' <summary>
-    ''' Reads every row of one table from a file with any of the four SQLite extensions that connect
-    ''' opens; any other extension returns an empty table. Exceptions are swallowed, so a failed read can come back
-    ''' empty, and callers then skip the table as having no data.
+    ''' Reads every row of one table from a file with any of the four SQLite extensions that
+    ''' connect opens; any other extension returns an empty table. Exceptions are swallowed, so a
+    ''' failed read can come back empty, and callers then skip the table as having no data.
     ''' </summary>
     Public Function GetdtData(ByVal tblName As String) As DataTable
         Dim strSQL As String

@@ -9,6 +9,11 @@ Module moddbHelper
     End Function
     Public dbName As String = U.dbNameWithoutExtension & "db"
 
+    ''' <summary>A table in neither key list gets no cls_ class and no CREATE_TBL_ constant.</summary>
+    Function HasPrimaryKey(ByVal table As String) As Boolean
+        Return U.arrtablesWithUniquePK.Contains(table) OrElse U.arrtablesWithoutUniqueWithPK.Contains(table)
+    End Function
+
     ''' <summary>
     ''' Builds the complete Java helper class in member order and writes it to U.filesLocation. The
     ''' class brace opened in the header is closed by the last line appended.
@@ -228,7 +233,7 @@ Module moddbHelper
         ' Only a table in one of CreateCreateTableSQL's two lists has a CREATE_TBL_ constant; a
         ' table without a primary key is left out here and below.
         For Each nextTable As String In U.arrUserTableList
-            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
+            If Not HasPrimaryKey(nextTable) Then Continue For
             sb.AppendLine(U.PD(3) & "db.execSQL(CREATE_TBL_" & nextTable.ToUpper & ");")
         Next
 
@@ -249,7 +254,7 @@ Module moddbHelper
         ' device. Every table is dropped and onCreate rebuilds them empty, so stored rows are lost
         ' on each version increase.
         For Each table_name As String In U.arrUserTableList
-            If Not U.arrtablesWithUniquePK.Contains(table_name) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(table_name) Then Continue For
+            If Not HasPrimaryKey(table_name) Then Continue For
 
             sb.AppendLine(U.PD(2) & "db.execSQL(getDropTableSQL(cls_" & table_name & ".TBL_" & table_name.ToString.ToUpper & "));")
         Next
@@ -262,7 +267,7 @@ Module moddbHelper
     Function CreateDataInsertStatements() As String
         Dim sb As New Text.StringBuilder
         For Each nextTable As String In U.arrUserTableList
-            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
+            If Not HasPrimaryKey(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 1, "Insert SQL statement for " & nextTable))
             sb.AppendLine(U.PD(1) & " " & U.JK("public") & "  boolean insert_" & nextTable.ToUpper & "(cls_" & nextTable & " c_" & nextTable & ")")
             sb.AppendLine(U.PD(1) & "{")
@@ -317,7 +322,7 @@ Module moddbHelper
         sb.AppendLine("*/")
 
         For Each nextTable As String In U.arrUserTableList
-            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
+            If Not HasPrimaryKey(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 2, "Method to " & U.JK("Return") & " a cursor object with selected rows from " & nextTable & "|How to use from MainActivity|===============|" & dbHelperName & " dbh;|dbh = " & U.JK("new") & " " & dbHelperName & "(MainActivity.this);|Cursor c = dbh.getSelectedData_From_" & nextTable & "();"))
             sb.AppendLine(U.CB(1, 1, "Method to get selected data from table " & nextTable))
             sb.AppendLine(U.PD(1) & U.JK("Public") & " Cursor getSelectedData_From_" & nextTable.ToUpper & "() {")
@@ -341,7 +346,7 @@ Module moddbHelper
         Dim sb As New Text.StringBuilder
 
         For Each nextTable As String In U.arrUserTableList
-            If Not U.arrtablesWithUniquePK.Contains(nextTable) AndAlso Not U.arrtablesWithoutUniqueWithPK.Contains(nextTable) Then Continue For
+            If Not HasPrimaryKey(nextTable) Then Continue For
             sb.AppendLine(U.CB(1, 2, "Method to " & U.JK("return") & " a class object with data from a selected table|How to use from MainActivity|============|" & dbHelperName & " dbh;|dbh = " & U.JK("new") & " " & dbHelperName & "(MainActivity.this);|"))
             Dim PrimaryKeyShortString As String = String.Empty
             For Each rowField As DataRow In U.dtFinalColumnSchema.Rows
