@@ -33,7 +33,7 @@ Module modBatchInsert
         End Select
 
         sb.AppendLine("")
-        sb.AppendLine("package " & U.packageName & ";")
+        sb.AppendLine("package " & Regex.Replace(U.packageName.ToString.Replace(";", ""), "^package\s+", "") & ";")
         sb.AppendLine("")
         sb.AppendLine("")
 
@@ -271,7 +271,12 @@ Module modBatchInsert
                             If dr2("AUTOINCREMENT") = False Then
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
                                 Dim aData As String = String.Empty
+                                ' As in the content-values writer, a NULL or empty value is written
+                                ' as <null>, which becomes the SQL literal null.
+                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then aType = "<null>"
                                 Select Case aType.ToLower
+                                    Case "<null>"
+                                        strInsert = strInsert & "<null>,"
                                     ' Values typed int or real are written unquoted; every other
                                     ' type is written as a quoted string.
                                     Case "int"
@@ -388,7 +393,12 @@ Module modBatchInsert
                                 rowNumber += 1
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
                                 Dim aData As String = String.Empty
+                                ' A NULL or empty value is bound with bindNull, as the
+                                ' content-values writer leaves it out.
+                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then aType = "<null>"
                                 Select Case aType.ToLower
+                                    Case "<null>"
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindNull(" & rowNumber & ");")
                                     Case "int"
                                         sbFinal.AppendLine(U.PD(1) & "stmt.bindLong(" & rowNumber & "," & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ");")
                                     Case "string"

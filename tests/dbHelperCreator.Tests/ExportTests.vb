@@ -46,7 +46,8 @@ Public Class ExportTests
 
     <Fact>
     Public Sub OnlyALeadingPackageWordIsDropped()
-        Dim file As String = MakeDb("mypackages.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)")
+        Dim file As String = MakeDb("mypackages.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY, label TEXT)", "INSERT INTO Item VALUES(1, 'pen')")
+        Form.chkIncludeData.Checked = True
         CreateFiles(file)
         Assert.Equal("com.example.mypackages", Form.lblPackageName.Text)
         Assert.Contains("package com.example.mypackages;", Written("mypackages_DataBaseHelper.java"))
@@ -59,5 +60,23 @@ Public Class ExportTests
         Form.btnCreateFiles.PerformClick()
         Assert.Contains("package com.packaged.app;", Written("mypackages_DataBaseHelper.java"))
         Assert.Contains("package com.packaged.app;", Written("cls_Item.java"))
+        Assert.Contains(Environment.NewLine & "package com.packaged.app;" & Environment.NewLine, Written("dbData_AsCV_Item.java"))
+    End Sub
+
+    <Fact>
+    Public Sub NullValuesAreWrittenAsNull()
+        Dim file As String = MakeDb("stock.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY AUTOINCREMENT, name TEXT, price REAL, qty INTEGER)",
+                                    "INSERT INTO Item(name,price,qty) VALUES('Pen',NULL,3),(NULL,2.5,NULL)")
+        Form.chkIncludeData.Checked = True
+        Form.rdoSQLFile.Checked = True
+        CreateFiles(file)
+        Dim sql As String = Written("dbData_AsSQL_Item.txt")
+        Assert.Contains("INSERT INTO Item(name,price,qty) VALUES (""Pen"",null,3);", sql)
+        Assert.Contains("INSERT INTO Item(name,price,qty) VALUES (null,2.5,null);", sql)
+        Form.rdoTransaction.Checked = True
+        Form.btnCreateFiles.PerformClick()
+        Assert.Contains("stmt.bindString(1,""Pen"");" & Environment.NewLine & "    stmt.bindNull(2);" & Environment.NewLine & "    stmt.bindLong(3,3);" & Environment.NewLine &
+                        "    stmt.execute();" & Environment.NewLine & "    stmt.clearBindings();" & Environment.NewLine & Environment.NewLine &
+                        "    stmt.bindNull(1);" & Environment.NewLine & "    stmt.bindDouble(2,2.5);" & Environment.NewLine & "    stmt.bindNull(3);", Written("dbDataAsTRN_Item.java"))
     End Sub
 End Class
