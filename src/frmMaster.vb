@@ -119,7 +119,7 @@ Public Class frmMaster
                 Try
 
                     ' GetFactory needs System.Data.SQLite registered as an ADO.NET provider. If it
-                    ' is not, it throws, and the empty Catch below swallows the error.
+                    ' is not, it throws, and the Catch below reports the error.
                     dbFactory = Common.DbProviderFactories.GetFactory("System.Data.SQLite")
                     dbConnection = dbFactory.CreateConnection
                     dbConnection.ConnectionString = "Data Source=" & dbFullPath & ";Version=3;"
@@ -146,8 +146,10 @@ Public Class frmMaster
 
                         End If
                     Next
+                    dbConnection.Close()
                     dbConnected = True
                 Catch ex As Exception
+                    UpdateProgress(ex.Message)
                 End Try
             Case ".xls", ".xlsx"
 
@@ -161,6 +163,9 @@ Public Class frmMaster
             UpdateProgress("Database connected successfully..")
         Else
             UpdateProgress("There was a problem connecting the database..")
+            ' The schema read last time is not shown again for a database that failed.
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End If
 
         dtFinalColumnSchema.Rows.Clear()
@@ -559,6 +564,7 @@ Public Class frmMaster
 
         ProgressBar1.Value = 0
         lbxProgress.Items.Clear()
+        dbConnected = False
 
         dgvUserTableColumns.DataSource = Nothing
         dtPrimaryKeysCount.Rows.Clear()

@@ -95,6 +95,17 @@ Public Class JobTests
     Public Sub Job5_ConnectWithoutDatabase()
         Assert.Equal("No database chosen", MessageOf(Sub() Form.btnConnect.PerformClick()))
         Assert.Empty(Form.lstTables.Items)
+        ' A file that is no database, connected after one that is, shows and keeps nothing of it.
+        SignIn()
+        ChooseDatabase(Shop())
+        Form.btnConnect.PerformClick()
+        Dim text As String = Path.Combine(Dir, "notes.db")
+        IO.File.WriteAllText(text, New String("x"c, 200))
+        ChooseDatabase(text)
+        Form.btnConnect.PerformClick()
+        Assert.Contains("There was a problem connecting the database..", Progress())
+        Assert.Equal(0, Form.dgvUserTableColumns.Rows.Count)
+        Assert.Equal("Database not connected", MessageOf(Sub() Form.btnCreateFiles.PerformClick()))
     End Sub
 
     <Fact>
