@@ -450,8 +450,9 @@ Public Class frmMaster
                     ' ORDINAL_POSITION.
                     For Each drColumn As DataRow In dtFinalColumnSchema.Rows
                         If drColumn("TABLE_NAME") = t Then
-                            ' Constants are emitted by key count. With one key, only the
-                            ' PK-and-unique column gets a constant, named <TABLE>_ID. With several
+                            ' Constants are emitted by key count. With one key, a PK-and-unique
+                            ' column gets a constant named <TABLE>_ID, and a key that is not unique
+                            ' (as in a WITHOUT ROWID table) one named after the column. With several
                             ' keys, every PK column gets one. Non-key columns, unique or not, always
                             ' get one.
                             Select Case PK_COUNT
@@ -461,6 +462,8 @@ Public Class frmMaster
                                         ' The column name is already "_ID" from the rename during
                                         ' connect.
                                         sb.AppendLine(JK("public") & "  static final String " & t.ToUpper & "_ID  = <SQ>_ID<SQ>;")
+                                    ElseIf drColumn("PRIMARY_KEY") = True Then
+                                        sb.AppendLine(JK("public") & "  static final String " & t.ToUpper & "_" & drColumn("COLUMN_NAME").ToString.ToUpper & " = <SQ>" & drColumn("COLUMN_NAME").ToString & "<SQ>;")
                                     End If
                                 Case Is > 1
                                     If drColumn("PRIMARY_KEY") = True AndAlso drColumn("UNIQUE") = False Then
@@ -499,6 +502,8 @@ Public Class frmMaster
                                 Case 1
                                     If drColumn("PRIMARY_KEY") = True AndAlso drColumn("UNIQUE") = True Then
                                         sb.AppendLine(PD(1) & JK("private") & " " & CDADCL(drColumn("DATA_TYPE").ToString) & " _ID;")
+                                    ElseIf drColumn("PRIMARY_KEY") = True Then
+                                        sb.AppendLine(PD(1) & JK("private") & " " & CDADCL(drColumn("DATA_TYPE").ToString) & " " & drColumn("COLUMN_NAME").ToString & ";")
                                     End If
                                 Case Is > 1
                                     If drColumn("PRIMARY_KEY") = True AndAlso drColumn("UNIQUE") = False Then

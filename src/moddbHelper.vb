@@ -290,8 +290,9 @@ Module moddbHelper
                     End If
                 End If
             Next
-            sb.AppendLine(U.PD(1) & "db.insert(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", null, cv);")
-            sb.AppendLine(U.PD(1) & U.JK("return") & " " & U.JK("true") & ";")
+            ' db.insert returns -1 when the row was not inserted, as on a constraint violation.
+            sb.AppendLine(U.PD(1) & "long rowId = db.insert(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", null, cv);")
+            sb.AppendLine(U.PD(1) & U.JK("return") & " rowId != -1;")
             sb.AppendLine(U.PD(1) & "}")
         Next
         Return sb.ToString
@@ -380,14 +381,16 @@ Module moddbHelper
             sb.AppendLine("//Place value to be filtered from the column;")
             sb.AppendLine(U.PD(1) & "String[] selectionArgs = null;")
             ' The filter is null until strWhere and selectionArgs are filled in by the app
-            ' developer. Until then the object is filled from the first row the query returns.
+            ' developer. Until then the object is filled from the first row the query returns; with
+            ' no row it keeps its empty fields.
             sb.AppendLine(U.PD(1) & "Cursor c = db.query(tblName, null, strWhere, selectionArgs, null, null, null);")
-            sb.AppendLine("c.moveToFirst();")
+            sb.AppendLine("if (c.moveToFirst()) {")
             For Each rowField As DataRow In U.dtFinalColumnSchema.Rows
                 If rowField.Item("TABLE_NAME") = nextTable Then
                     sb.AppendLine("c_" & nextTable & ".Set" & rowField.Item("COLUMN_NAME").ToString & "(c.get" & U.CDADCL2(rowField.Item("DATA_TYPE")) & "(c.getColumnIndex(<SQ>" & rowField.Item("COLUMN_NAME") & "<SQ>)));")
                 End If
             Next
+            sb.AppendLine("}")
             sb.AppendLine(" c.close();")
             sb.AppendLine(U.JK("return") & " c_" & nextTable & ";")
             sb.Append("};")
@@ -496,12 +499,11 @@ Module moddbHelper
             Dim strString1 As String = "String[] strValues = " & U.JK("New") & "  String[]"
             For Each rowField As DataRow In U.dtFinalColumnSchema.Rows
                 If rowField.Item("TABLE_NAME") = nextTable Then
-                    ' The first column that is both primary key and unique is the only one used,
-                    ' and Exit For ends the search there.
-                    If rowField.Item("PRIMARY_KEY") = True And rowField.Item("UNIQUE") = True Then
+                    ' A table here has one primary key column, unique or not (as in a WITHOUT
+                    ' ROWID table). It is the only one used, and Exit For ends the search there.
+                    If rowField.Item("PRIMARY_KEY") = True Then
                         strString = strString & "<SQ>" & rowField.Item("COLUMN_NAME").ToString & " = ? <SQ>;"
                         strString1 = strString1 & "{String.valueOf(c_" & nextTable & ".Get" & rowField.Item("COLUMN_NAME").ToString & "())};"
-                        ' With no such column, strWhere and strValues get no value text.
                         Exit For
                     End If
                 End If

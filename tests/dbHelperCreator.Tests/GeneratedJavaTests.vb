@@ -7,7 +7,8 @@ Public Class GeneratedJavaTests
             "CREATE TABLE Person(_id INTEGER PRIMARY KEY AUTOINCREMENT, name TEXT NOT NULL, age INTEGER DEFAULT 0, score REAL)",
             "CREATE TABLE Enrol(student INTEGER, course TEXT, grade REAL, PRIMARY KEY(student, course))",
             "CREATE TABLE Account(_id INTEGER PRIMARY KEY AUTOINCREMENT, username TEXT NOT NULL UNIQUE, pin INTEGER)",
-            "CREATE TABLE Loose(a TEXT, b INT)"))
+            "CREATE TABLE Loose(a TEXT, b INT)",
+            "CREATE TABLE Tag(code TEXT, label TEXT, PRIMARY KEY(code)) WITHOUT ROWID"))
     End Sub
 
     ''' <summary>The SQL that the helper's CREATE_TBL_ constant of the table builds.</summary>
@@ -64,6 +65,18 @@ Public Class GeneratedJavaTests
         Assert.Contains("private String username;", account)
         Assert.Contains("this.username = username;", account)
         Assert.Contains("cv.put(cls_Account.ACCOUNT_USERNAME, c_Account.Getusername());", Written("school_DataBaseHelper.java"))
+    End Sub
+
+    ' A WITHOUT ROWID table's one key column is not unique, so it keeps its own name.
+    <Fact>
+    Public Sub SingleKeyThatIsNotUniqueGetsConstantFieldAndDelete()
+        CreateForIssueDatabase()
+        Dim tag As String = Written("cls_Tag.java")
+        Assert.Contains("TAG_CODE = ""code"";", tag)
+        Assert.Contains("private String code;", tag)
+        Dim helper As String = Written("school_DataBaseHelper.java")
+        Dim delete As String = helper.Substring(helper.IndexOf("delete_From_TBL_TAG"))
+        Assert.Contains("String strWhere = ""code = ? "";", delete.Substring(0, delete.IndexOf("}")))
     End Sub
 
     ' Each declared type takes SQLite's affinity in CREATE TABLE, and the Java type and Cursor
