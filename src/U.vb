@@ -66,6 +66,11 @@ Module U
         Return text.Replace("<SQ>", Chr(34))
     End Function
 
+    ''' <summary>A value as the text of a Java string literal: backslashes, double quotes and line breaks escaped.</summary>
+    Public Function EscapeJava(ByVal text As String) As String
+        Return text.Replace("\", "\\").Replace(Chr(34), "\" & Chr(34)).Replace(vbCr, "\r").Replace(vbLf, "\n")
+    End Function
+
     ''' <summary>The SQLite column type for a declared type, by SQLite's affinity rules.</summary>
     Public Function CDATC(ByVal dataType As String) As String
         Dim t As String = dataType.ToLower

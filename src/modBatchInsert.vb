@@ -147,6 +147,7 @@ Module modBatchInsert
                 sbFinal.AppendLine(U.PD(1) & "dbh =  " & U.JK("new") & "  " & U.dbNameWithoutExtension & "_DataBaseHelper(context);")
                 sbFinal.AppendLine(U.PD(1) & "SQLiteDatabase db = dbh.getWritableDatabase();")
                 sbFinal.AppendLine(U.PD(2) & "ContentValues cv;")
+                sbFinal.AppendLine(U.PD(2) & "boolean inserted = true;")
                 ' The emitted code calls setTransactionSuccessful before endTransaction. Without
                 ' it, endTransaction rolls back every insert.
                 sbFinal.AppendLine(U.PD(2) & "db.beginTransaction();")
@@ -164,23 +165,21 @@ Module modBatchInsert
                             If dr2("AUTOINCREMENT") = False Then
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
                                 Dim aData As String = String.Empty
-                                ' DBNull.ToString() gives "", and VB's = treats Nothing as "", so
-                                ' both NULL and empty-string values are emitted as null.
-                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then
+                                ' A NULL value gets no put; an empty string is written as "".
+                                If IsDBNull(dr.Item(dr2("ORDINAL_POSITION"))) Then
                                     aData = "<null>"
                                 Else
                                     Select Case aType.ToLower
                                         Case "int"
                                             aData = dr.Item(dr2("ORDINAL_POSITION")).ToString()
                                         Case "string"
-                                            ' Double quotes in the value become single quotes and
-                                            ' backslashes are dropped, so the value cannot end the
-                                            ' Java string literal early.
-                                            aData = "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
+                                            ' Quotes, backslashes and line breaks are escaped, so the
+                                            ' value cannot end the Java string literal early.
+                                            aData = "<SQ>" & U.EscapeJava(dr.Item(dr2("ORDINAL_POSITION")).ToString()) & "<SQ>"
                                         Case "real"
                                             aData = dr.Item(dr2("ORDINAL_POSITION")).ToString()
                                         Case Else
-                                            aData = "<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString().Replace(Chr(34), "'").Replace("\", "") & "<SQ>"
+                                            aData = "<SQ>" & U.EscapeJava(dr.Item(dr2("ORDINAL_POSITION")).ToString()) & "<SQ>"
                                     End Select
 
                                     ' As in the helper's insert method, a column named _id is
@@ -204,7 +203,8 @@ Module modBatchInsert
 
                     Next
 
-                    sbFinal.AppendLine(U.PD(2) & "db.insert(cls_" & tbl & ".TBL_" & tbl.ToUpper & ", null, cv);")
+                    ' db.insert returns -1 for a row that was not inserted.
+                    sbFinal.AppendLine(U.PD(2) & "inserted &= db.insert(cls_" & tbl & ".TBL_" & tbl.ToUpper & ", null, cv) != -1;")
 
 
                 Next
@@ -212,7 +212,7 @@ Module modBatchInsert
 
                 sbFinal.AppendLine(U.PD(1) & "db.setTransactionSuccessful();")
                 sbFinal.AppendLine(U.PD(1) & "db.endTransaction();")
-                sbFinal.AppendLine(U.PD(1) & U.JK("return") & " " & U.JK("true") & ";")
+                sbFinal.AppendLine(U.PD(1) & U.JK("return") & " inserted;")
                 sbFinal.AppendLine(U.PD(1) & "}")
                 sbFinal.AppendLine(U.PD(0) & "}")
 
@@ -271,9 +271,9 @@ Module modBatchInsert
                             If dr2("AUTOINCREMENT") = False Then
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
                                 Dim aData As String = String.Empty
-                                ' As in the content-values writer, a NULL or empty value is written
-                                ' as <null>, which becomes the SQL literal null.
-                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then aType = "<null>"
+                                ' A NULL value is written as <null>, which becomes the SQL literal
+                                ' null.
+                                If IsDBNull(dr.Item(dr2("ORDINAL_POSITION"))) Then aType = "<null>"
                                 Select Case aType.ToLower
                                     Case "<null>"
                                         strInsert = strInsert & "<null>,"
@@ -393,20 +393,20 @@ Module modBatchInsert
                                 rowNumber += 1
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
                                 Dim aData As String = String.Empty
-                                ' A NULL or empty value is bound with bindNull, as the
-                                ' content-values writer leaves it out.
-                                If dr.Item(dr2("ORDINAL_POSITION")).ToString() = Nothing Then aType = "<null>"
+                                ' A NULL value is bound with bindNull, as the content-values
+                                ' writer leaves it out.
+                                If IsDBNull(dr.Item(dr2("ORDINAL_POSITION"))) Then aType = "<null>"
                                 Select Case aType.ToLower
                                     Case "<null>"
                                         sbFinal.AppendLine(U.PD(1) & "stmt.bindNull(" & rowNumber & ");")
                                     Case "int"
                                         sbFinal.AppendLine(U.PD(1) & "stmt.bindLong(" & rowNumber & "," & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ");")
                                     Case "string"
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString() & "<SQ>);")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & U.EscapeJava(dr.Item(dr2("ORDINAL_POSITION")).ToString()) & "<SQ>);")
                                     Case "real"
                                         sbFinal.AppendLine(U.PD(1) & "stmt.bindDouble(" & rowNumber & "," & dr.Item(dr2("ORDINAL_POSITION")).ToString() & ");")
                                     Case Else
-                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & dr.Item(dr2("ORDINAL_POSITION")).ToString() & "<SQ>);")
+                                        sbFinal.AppendLine(U.PD(1) & "stmt.bindString(" & rowNumber & ",<SQ>" & U.EscapeJava(dr.Item(dr2("ORDINAL_POSITION")).ToString()) & "<SQ>);")
                                 End Select
                             End If
                         End If

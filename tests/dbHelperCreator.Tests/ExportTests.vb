@@ -66,17 +66,32 @@ Public Class ExportTests
     <Fact>
     Public Sub NullValuesAreWrittenAsNull()
         Dim file As String = MakeDb("stock.db", "CREATE TABLE Item(_id INTEGER PRIMARY KEY AUTOINCREMENT, name TEXT, price REAL, qty INTEGER)",
-                                    "INSERT INTO Item(name,price,qty) VALUES('Pen',NULL,3),(NULL,2.5,NULL)")
+                                    "INSERT INTO Item(name,price,qty) VALUES('Pen',NULL,3),(NULL,2.5,NULL),('',1.5,0)")
         Form.chkIncludeData.Checked = True
         Form.rdoSQLFile.Checked = True
         CreateFiles(file)
         Dim sql As String = Written("dbData_AsSQL_Item.txt")
         Assert.Contains("INSERT INTO Item(name,price,qty) VALUES (""Pen"",null,3);", sql)
         Assert.Contains("INSERT INTO Item(name,price,qty) VALUES (null,2.5,null);", sql)
+        Assert.Contains("INSERT INTO Item(name,price,qty) VALUES ("""",1.5,0);", sql)
         Form.rdoTransaction.Checked = True
         Form.btnCreateFiles.PerformClick()
         Assert.Contains("stmt.bindString(1,""Pen"");" & Environment.NewLine & "    stmt.bindNull(2);" & Environment.NewLine & "    stmt.bindLong(3,3);" & Environment.NewLine &
                         "    stmt.execute();" & Environment.NewLine & "    stmt.clearBindings();" & Environment.NewLine & Environment.NewLine &
                         "    stmt.bindNull(1);" & Environment.NewLine & "    stmt.bindDouble(2,2.5);" & Environment.NewLine & "    stmt.bindNull(3);", Written("dbDataAsTRN_Item.java"))
+        Assert.Contains("stmt.bindString(1,"""");", Written("dbDataAsTRN_Item.java"))
+    End Sub
+
+    <Fact>
+    Public Sub TextIsEscapedInJavaLiterals()
+        Dim file As String = MakeDb("notes.db", "CREATE TABLE Note(_id INTEGER PRIMARY KEY, body TEXT NOT NULL)",
+                                    "INSERT INTO Note VALUES(1, 'say ""hi"" C:\dir' || char(10) || 'next')")
+        Form.chkIncludeData.Checked = True
+        CreateFiles(file)
+        Dim literal As String = """say \""hi\"" C:\\dir\nnext"""
+        Assert.Contains("cv.put(cls_Note.NOTE_BODY," & literal & ");", Written("dbData_AsCV_Note.java"))
+        Form.rdoTransaction.Checked = True
+        Form.btnCreateFiles.PerformClick()
+        Assert.Contains("stmt.bindString(2," & literal & ");", Written("dbDataAsTRN_Note.java"))
     End Sub
 End Class
