@@ -21,6 +21,13 @@ Public Class GeneratedJavaTests
             Select(Function(m) If(m.Groups(1).Success, m.Groups(1).Value, constants(m.Groups(2).Value))))
     End Function
 
+    ''' <summary>The helper's delete method for the table, up to its closing brace.</summary>
+    Private Function DeleteMethod(table As String) As String
+        Dim helper As String = Written("school_DataBaseHelper.java")
+        Dim delete As String = helper.Substring(helper.IndexOf("delete_From_TBL_" & table))
+        Return delete.Substring(0, delete.IndexOf("}"))
+    End Function
+
     <Fact>
     Public Sub DefaultKeepsItsKeyword()
         CreateForIssueDatabase()
@@ -44,9 +51,7 @@ Public Class GeneratedJavaTests
     <Fact>
     Public Sub CompositeKeyDeleteFiltersOnTheFirstColumn()
         CreateForIssueDatabase()
-        Dim helper As String = Written("school_DataBaseHelper.java")
-        Dim delete As String = helper.Substring(helper.IndexOf("delete_From_TBL_ENROL"))
-        Assert.Contains("String strWhere = ""student = ? "";", delete.Substring(0, delete.IndexOf("}")))
+        Assert.Contains("String strWhere = ""student = ? "";", DeleteMethod("ENROL"))
     End Sub
 
     <Fact>
@@ -74,9 +79,7 @@ Public Class GeneratedJavaTests
         Dim tag As String = Written("cls_Tag.java")
         Assert.Contains("TAG_CODE = ""code"";", tag)
         Assert.Contains("private String code;", tag)
-        Dim helper As String = Written("school_DataBaseHelper.java")
-        Dim delete As String = helper.Substring(helper.IndexOf("delete_From_TBL_TAG"))
-        Assert.Contains("String strWhere = ""code = ? "";", delete.Substring(0, delete.IndexOf("}")))
+        Assert.Contains("String strWhere = ""code = ? "";", DeleteMethod("TAG"))
     End Sub
 
     ' Each declared type takes SQLite's affinity in CREATE TABLE, and the Java type and Cursor
