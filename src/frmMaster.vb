@@ -129,8 +129,6 @@ Public Class frmMaster
                     dtSchemaTables = dbConnection.GetSchema("Tables")
                     dtSchemaColumns = dbConnection.GetSchema("Columns")
 
-                    Dim cmd As Common.DbCommand = dbConnection.CreateCommand()
-
                     arrUserTableList.Clear()
                     For Each drSchemaTables As DataRow In dtSchemaTables.Rows
                         ' Android's metadata table and SQLite's sequence table are internal and
@@ -233,11 +231,10 @@ Public Class frmMaster
 
         dtFinalColumnSchema.DefaultView.Sort = "ORDINAL_POSITION"
 
-        Dim dtTemp As New DataTable
         ' The grid gets its own copy so its sort is independent of
         ' dtFinalColumnSchema.DefaultView, whose RowFilter and Sort are changed during file
         ' creation.
-        dtTemp = dtFinalColumnSchema.Copy()
+        Dim dtTemp As DataTable = dtFinalColumnSchema.Copy()
         dtTemp.DefaultView.Sort = "TABLE_NAME Asc,ORDINAL_POSITION Asc"
 
         Application.DoEvents()
@@ -372,7 +369,7 @@ Public Class frmMaster
         End Try
 
         packageName = lblPackageName.Text.Trim.ToLower
-        If packageName.ToString.Trim.Length = 0 Then
+        If packageName.Trim.Length = 0 Then
             MessageBox.Show(Me, "Enter package name", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -429,12 +426,12 @@ Public Class frmMaster
             Dim sb As New Text.StringBuilder
             ' Every ";" and a leading "package " are removed before the declaration is rebuilt. For
             ' example, "package com.example.mydb;" becomes "package com.example.mydb;".
-            Dim packageNameDeclaration As String = "package " & Regex.Replace(packageName.ToString.Replace(";", ""), "^package\s+", "").ToLower & ";"
+            Dim packageNameDeclaration As String = "package " & Regex.Replace(packageName.Replace(";", ""), "^package\s+", "").ToLower & ";"
 
             sb.AppendLine(GetClassdetailsComment("cls_" & t))
             sb.AppendLine(packageNameDeclaration)
             sb.AppendLine(GetClassName(t))
-            sb.AppendLine(JK("public") & " static final String " & "TBL_" & t.ToUpper & "=<SQ>" & t.ToString & "<SQ>;")
+            sb.AppendLine(JK("public") & " static final String " & "TBL_" & t.ToUpper & "=<SQ>" & t & "<SQ>;")
 
             sb.AppendLine(CB(0, 1, "Columns of table : " & t))
             dtFinalColumnSchema.DefaultView.Sort = "ORDINAL_POSITION ASC"
@@ -549,7 +546,6 @@ Public Class frmMaster
 
 #Region "BUTTONS"
     Private Sub btnPackageName_Click(sender As Object, e As EventArgs) Handles btnPackageName.Click
-        Dim strTableName As String = String.Empty
         Dim lf As New frmPackageName
         ' The label changes only on OK. On cancel it keeps its current text.
         If lf.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -598,7 +594,6 @@ Public Class frmMaster
 
 #Region "ABOUT and HELP"
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
-        Dim lf As New frmAbout
         frmAbout.ShowDialog()
     End Sub
 #End Region

@@ -33,7 +33,7 @@ Module modBatchInsert
         End Select
 
         sb.AppendLine("")
-        sb.AppendLine("package " & Regex.Replace(U.packageName.ToString.Replace(";", ""), "^package\s+", "") & ";")
+        sb.AppendLine("package " & Regex.Replace(U.packageName.Replace(";", ""), "^package\s+", "") & ";")
         sb.AppendLine("")
         sb.AppendLine("")
 
@@ -120,9 +120,7 @@ Module modBatchInsert
 
             sbFinal.AppendLine(GetInsertFileHeader("CV", tbl))
 
-            Dim dt As New DataTable()
-
-            dt = GetdtData(tbl)
+            Dim dt As DataTable = GetdtData(tbl)
 
             If dt.Rows.Count > 0 Then
 
@@ -136,11 +134,10 @@ Module modBatchInsert
                 sbFinal.AppendLine(" " & U.JK("public") & "  class dbData_AsCV_" & tbl & "{")
                 sbFinal.AppendLine(U.PD(1) & " " & U.JK("public") & "  boolean insert_BULK_DATA_To_" & tbl.ToUpper & "(Context context)")
 
-                Dim strInsertData As String = String.Empty
 
 
                 sbFinal.AppendLine(U.PD(1) & "{")
-                sbFinal.AppendLine(U.PD(1) & "" & "")
+                sbFinal.AppendLine(U.PD(1))
 
 
                 sbFinal.AppendLine(U.PD(1) & U.dbNameWithoutExtension & "_DataBaseHelper dbh;")
@@ -152,8 +149,6 @@ Module modBatchInsert
                 ' it, endTransaction rolls back every insert.
                 sbFinal.AppendLine(U.PD(2) & "db.beginTransaction();")
 
-
-                Dim rowNumber As Integer = 0
 
                 For Each dr As DataRow In dt.Rows
                     sbFinal.AppendLine(U.PD(2) & "cv =  " & U.JK("new") & "  ContentValues();")
@@ -244,14 +239,11 @@ Module modBatchInsert
             Dim sb As New StringBuilder()
             Dim sbFinal As New StringBuilder()
 
-            Dim dt As New DataTable()
-
-            dt = GetdtData(tbl)
+            Dim dt As DataTable = GetdtData(tbl)
 
             If dt.Rows.Count > 0 Then
 
                 For Each dr As DataRow In dt.Rows
-                    Dim rowNumber As Integer = 0
                     Dim strInsert As String = "INSERT INTO " & tbl & "("
 
                     For Each dr2 As DataRow In U.dtFinalColumnSchema.Rows
@@ -270,7 +262,6 @@ Module modBatchInsert
                         If dr2("TABLE_NAME") = tbl Then
                             If dr2("AUTOINCREMENT") = False Then
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
-                                Dim aData As String = String.Empty
                                 ' A NULL value is written as <null>, which becomes the SQL literal
                                 ' null.
                                 If IsDBNull(dr.Item(dr2("ORDINAL_POSITION"))) Then aType = "<null>"
@@ -331,8 +322,7 @@ Module modBatchInsert
             Dim sbFinal As New StringBuilder()
             sbFinal.AppendLine(GetInsertFileHeader("TRN", tbl))
 
-            Dim dt As New DataTable()
-            dt = GetdtData(tbl)
+            Dim dt As DataTable = GetdtData(tbl)
             sbFinal.AppendLine(" " & U.JK("public") & "  class dbDataAsTRN_" & tbl & "{")
             sbFinal.AppendLine(U.CB(2, 1, "Bulk Insert method for " & tbl))
             sbFinal.AppendLine(U.CB(2, 2, "It is not recommnended to include bulk insert data in your application|Either place the db (with data) in the resources folder and copy while first run|Or download data from a remote server and update the db."))
@@ -341,9 +331,8 @@ Module modBatchInsert
                                       "|" & "dbBkIn_" & tbl & ".insert_BULK_DATA_To_" & tbl.ToUpper & "(MainActivity.this);"))
 
             sbFinal.AppendLine(U.PD(1) & " " & U.JK("public") & "  boolean insert_BULK_DATA_To_" & tbl.ToUpper & "(Context context, SQLiteDatabase db)")
-            Dim strInsertData As String = String.Empty
             sbFinal.AppendLine(U.PD(1) & "{")
-            sbFinal.AppendLine(U.PD(1) & "" & "")
+            sbFinal.AppendLine(U.PD(1))
             ' <SQ> later becomes the double quotes that wrap the SQL text as a Java string.
             Dim strInsert As String = "String strSQLInsert = <SQ>INSERT INTO " & tbl & "("
 
@@ -392,7 +381,6 @@ Module modBatchInsert
                                 ' nth bind always matches the nth "?".
                                 rowNumber += 1
                                 Dim aType As String = U.CDADI(dr2("DATA_TYPE"))
-                                Dim aData As String = String.Empty
                                 ' A NULL value is bound with bindNull, as the content-values
                                 ' writer leaves it out.
                                 If IsDBNull(dr.Item(dr2("ORDINAL_POSITION"))) Then aType = "<null>"
@@ -453,7 +441,6 @@ Module modBatchInsert
         U.dbConnection = U.dbFactory.CreateConnection()
         U.dbConnection.ConnectionString = "Data Source=" & U.dbFullPath & ";Version=3;"
         If U.dbConnection Is Nothing Then U.dbConnection.Open()
-        Dim sb As New StringBuilder
         If Not U.dbConnection Is Nothing Then
             Using U.dbConnection
                 Try

@@ -49,7 +49,7 @@ Module moddbHelper
         Dim filedataStr As String = U.SQ(SB.ToString)
         ' The file name must equal the public class name, or the Java compiler rejects the file.
         Dim filePath As String = IO.Path.Combine(U.filesLocation, dbHelperName & ".java")
-        U.WriteFile(filedataStr.ToString, filePath)
+        U.WriteFile(filedataStr, filePath)
         frmMaster.UpdateProgress("Created " & dbHelperName & ".java")
     End Sub
 
@@ -61,7 +61,7 @@ Module moddbHelper
         sb.Append(HowtoCalldbHelper)
         ' ";" and a leading "package " are removed first, so "com.example.app" and "package
         ' com.example.app;" both give one declaration.
-        Dim PackageStr As String = "package " & Regex.Replace(U.packageName.ToString.Replace(";", ""), "^package\s+", "") & ";"
+        Dim PackageStr As String = "package " & Regex.Replace(U.packageName.Replace(";", ""), "^package\s+", "") & ";"
         sb.AppendLine(PackageStr)
         sb.AppendLine("")
         sb.AppendLine("")
@@ -152,14 +152,14 @@ Module moddbHelper
                     Dim emptySpace As String = IIf((nullstr.Length + autoincrementstr.Length + uniqueStr.Length) = 0, "", " ")
 
                     Dim colName As String = IIf(rowField.Item("PRIMARY_KEY") = True AndAlso rowField.Item("UNIQUE") = True, "cls_" & nextTable & "." & nextTable.ToUpper & "_ID", "cls_" & nextTable & "." & nextTable.ToUpper & "_" & rowField.Item("COLUMN_NAME").ToString.ToUpper)
-                    createStr = createStr & U.PD(3) & " + " & colName & " + <SQ> " & U.CDATC(rowField.Item("DATA_TYPE")) & emptySpace & nullstr & "" & autoincrementstr & uniqueStr & defaultvalueStr & " , <SQ>" & vbCrLf
+                    createStr = createStr & U.PD(3) & " + " & colName & " + <SQ> " & U.CDATC(rowField.Item("DATA_TYPE")) & emptySpace & nullstr & autoincrementstr & uniqueStr & defaultvalueStr & " , <SQ>" & vbCrLf
 
                 End If
             Next
             ' Each column line in this part ends with " , <SQ>" and a line break, 9 characters.
             ' Cutting 7 and adding <SQ> back keeps the comma, so the PRIMARY KEY clause written
             ' below can follow the last column.
-            createStr = createStr.ToString.Substring(0, createStr.Length - 7)
+            createStr = createStr.Substring(0, createStr.Length - 7)
             createStr = createStr & "<SQ>"
             sb.AppendLine(createStr)
             createStr = createStr.Substring(0, createStr.Length - 3)
@@ -196,7 +196,7 @@ Module moddbHelper
         Next
         ' The key clause begins with "+ " and its first entry also starts with "+", giving "+ +".
         ' This merges them into one operator, and the second replace collapses double spaces.
-        Return sb.ToString.ToString.Replace("+ +", "+").Replace("  ", " ")
+        Return sb.ToString.Replace("+ +", "+").Replace("  ", " ")
 
     End Function
 
@@ -256,7 +256,7 @@ Module moddbHelper
         For Each table_name As String In U.arrUserTableList
             If Not HasPrimaryKey(table_name) Then Continue For
 
-            sb.AppendLine(U.PD(2) & "db.execSQL(getDropTableSQL(cls_" & table_name & ".TBL_" & table_name.ToString.ToUpper & "));")
+            sb.AppendLine(U.PD(2) & "db.execSQL(getDropTableSQL(cls_" & table_name & ".TBL_" & table_name.ToUpper & "));")
         Next
         sb.AppendLine(U.PD(2) & "onCreate(db);")
         sb.AppendLine(U.PD(1) & "}")
@@ -291,7 +291,7 @@ Module moddbHelper
                 End If
             Next
             ' db.insert returns -1 when the row was not inserted, as on a constraint violation.
-            sb.AppendLine(U.PD(1) & "long rowId = db.insert(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", null, cv);")
+            sb.AppendLine(U.PD(1) & "long rowId = db.insert(cls_" & nextTable & ".TBL_" & nextTable.ToUpper & ", null, cv);")
             sb.AppendLine(U.PD(1) & U.JK("return") & " rowId != -1;")
             sb.AppendLine(U.PD(1) & "}")
         Next
@@ -436,7 +436,7 @@ Module moddbHelper
             ' Nothing and Substring throws. The Substring drops the trailing comma.
             sb.AppendLine(U.PD(2) & "String strWhere = <SQ>" & whereStr.Substring(0, whereStr.Length - 1) & "<SQ>;")
             sb.AppendLine(U.PD(2) & "String[] strValues = " & U.JK("New") & " String[] {" & valueStr.Substring(0, valueStr.Length - 1) & "};")
-            sb.Append(vbCrLf & U.PD(1) & U.JK("Return") & " db.update(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", cv, strWhere, strValues);")
+            sb.Append(vbCrLf & U.PD(1) & U.JK("Return") & " db.update(cls_" & nextTable & ".TBL_" & nextTable.ToUpper & ", cv, strWhere, strValues);")
             sb.AppendLine(U.PD(1) & "}")
 
         Next
@@ -477,7 +477,7 @@ Module moddbHelper
             ' table. The Substring drops the trailing " AND ".
             sb.AppendLine(U.PD(2) & "String strWhere = <SQ>" & whereStr.Substring(0, whereStr.Length - 5) & "<SQ>;")
             sb.AppendLine(U.PD(2) & "String[] strValues = " & U.JK("New") & " String[] {" & valueStr.Substring(0, valueStr.Length - 1) & "};")
-            sb.Append(vbCrLf & U.PD(1) & U.JK("Return") & " db.update(cls_" & nextTable & ".TBL_" & nextTable.ToString.ToUpper & ", cv, strWhere, strValues);")
+            sb.Append(vbCrLf & U.PD(1) & U.JK("Return") & " db.update(cls_" & nextTable & ".TBL_" & nextTable.ToUpper & ", cv, strWhere, strValues);")
             sb.AppendLine(U.PD(1) & "}")
         Next
         Return sb.ToString
