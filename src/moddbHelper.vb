@@ -90,7 +90,7 @@ Module moddbHelper
     ''' </summary>
     Function CreateCreateTableSQL() As String
         Dim sb As New Text.StringBuilder
-        '' Part 1 : Tables WITHOUT primary key and WITH Unique field
+        '' Part 1 : Tables with a primary key of one column
         For Each nextTable As String In U.arrtablesWithUniquePK
             sb.AppendLine(U.CB(1, 1, "create table SQL statement for table : " & nextTable))
             Dim createStr As String = String.Empty
@@ -137,7 +137,7 @@ Module moddbHelper
             U.arrTablesToCreate.Remove(nextTable)
         Next
 
-        '' Part 2 : Tables with WITHOUT primary key and WITHOUT Unique field
+        '' Part 2 : Tables with a primary key of several columns
         For Each nextTable As String In U.arrtablesWithoutUniqueWithPK
             sb.AppendLine(U.CB(1, 1, "create table SQL statement for table : " & nextTable))
             Dim createStr As String = String.Empty
@@ -443,7 +443,7 @@ Module moddbHelper
 
 
         '###########################################################################################
-        ' case 2 tables without primary key BUT with ID
+        ' case 2 tables with a primary key of several columns
 
 
         For Each nextTable As String In U.arrtablesWithoutUniqueWithPK
