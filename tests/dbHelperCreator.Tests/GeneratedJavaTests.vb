@@ -2,7 +2,7 @@
 Public Class GeneratedJavaTests
     Inherits ProgramTest
 
-    Private Sub CreateForIssueDatabase()
+    Private Sub CreateForSchoolDatabase()
         CreateFiles(MakeDb("school.db",
             "CREATE TABLE Person(_id INTEGER PRIMARY KEY AUTOINCREMENT, name TEXT NOT NULL, age INTEGER DEFAULT 0, score REAL)",
             "CREATE TABLE Enrol(student INTEGER, course TEXT, grade REAL, PRIMARY KEY(student, course))",
@@ -30,13 +30,13 @@ Public Class GeneratedJavaTests
 
     <Fact>
     Public Sub DefaultKeepsItsKeyword()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Assert.Equal("CREATE TABLE Person(_ID INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT UNIQUE,name TEXT NOT NULL,age INTEGER DEFAULT 0,score REAL);", CreateStatement("Person"))
     End Sub
 
     <Fact>
     Public Sub CompositeKeyClauseRunsInSQLite()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Dim enrol As String = CreateStatement("Enrol")
         Assert.Equal("CREATE TABLE Enrol(student INTEGER NOT NULL , course TEXT NOT NULL , grade REAL , PRIMARY KEY ( student ,course));", enrol)
         MakeDb("check.db", CreateStatement("Person"), enrol, CreateStatement("Account"))
@@ -44,19 +44,19 @@ Public Class GeneratedJavaTests
 
     <Fact>
     Public Sub CompositeKeyUpdateJoinsWithAnd()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Assert.Contains("String strWhere = ""student = ? AND course = ?"";", Written("school_DataBaseHelper.java"))
     End Sub
 
     <Fact>
     Public Sub CompositeKeyDeleteFiltersOnTheFirstColumn()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Assert.Contains("String strWhere = ""student = ? "";", DeleteMethod("ENROL"))
     End Sub
 
     <Fact>
     Public Sub TableWithoutKeyIsLeftOut()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Assert.DoesNotContain("LOOSE", Written("school_DataBaseHelper.java").ToUpper)
         Assert.False(IO.File.Exists(Path.Combine(Dir, "cls_Loose.java")))
         Assert.Contains("db.execSQL(CREATE_TBL_ENROL);", Written("school_DataBaseHelper.java"))
@@ -64,7 +64,7 @@ Public Class GeneratedJavaTests
 
     <Fact>
     Public Sub UniqueColumnGetsConstantAndField()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Dim account As String = Written("cls_Account.java")
         Assert.Contains("ACCOUNT_USERNAME = ""username"";", account)
         Assert.Contains("private String username;", account)
@@ -75,7 +75,7 @@ Public Class GeneratedJavaTests
     ' A WITHOUT ROWID table's one key column is not unique, so it keeps its own name.
     <Fact>
     Public Sub SingleKeyThatIsNotUniqueGetsConstantFieldAndDelete()
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Dim tag As String = Written("cls_Tag.java")
         Assert.Contains("TAG_CODE = ""code"";", tag)
         Assert.Contains("private String code;", tag)
@@ -101,7 +101,7 @@ Public Class GeneratedJavaTests
     <Fact>
     Public Sub FileThatCannotBeWrittenIsReported()
         Directory.CreateDirectory(Path.Combine(Dir, "cls_Person.java"))
-        CreateForIssueDatabase()
+        CreateForSchoolDatabase()
         Assert.Contains("Error writing " & Path.Combine(Dir, "cls_Person.java"), Progress())
         Assert.DoesNotContain("Created cls_Person.java", Progress())
         Assert.Contains("Created cls_Account.java", Progress())

@@ -24,7 +24,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job1_Start()
+    Public Sub Start()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dbHelperCreator.exe")
         Using program As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
             Threading.Thread.Sleep(4000)
@@ -44,7 +44,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_ChooseInputDatabase()
+    Public Sub ChooseInputDatabase()
         Dim file As String = Shop()
         ChooseDatabase(file)
         Assert.Equal(file, Form.lblInputFileLocation.Text)
@@ -53,7 +53,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ChooseOutputFolder()
+    Public Sub ChooseOutputFolder()
         Dim output As String = Directory.CreateDirectory(Path.Combine(Dir, "out")).FullName
         ChooseFolder(output, "OK")
         Assert.Equal(output, Form.lblFilesLocation.Text)
@@ -62,7 +62,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_PackageName()
+    Public Sub PackageName()
         SetPackageName("org.demo.app", "OK")
         Assert.Equal("org.demo.app", Form.lblPackageName.Text)
         Dim shown As String = Nothing
@@ -77,7 +77,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_Connect()
+    Public Sub Connect()
         ChooseDatabase(Shop())
         Form.btnConnect.PerformClick()
         Dim rows = Form.dgvUserTableColumns.Rows.Cast(Of DataGridViewRow).ToList
@@ -92,7 +92,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_ConnectWithoutDatabase()
+    Public Sub ConnectWithoutDatabase()
         Assert.Equal("No database chosen", MessageOf(Sub() Form.btnConnect.PerformClick()))
         Assert.Empty(Form.lstTables.Items)
         ' A file that is no database, connected after one that is, shows and keeps nothing of it.
@@ -109,7 +109,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_SignInIsKeptAndRestored()
+    Public Sub SignInIsKeptAndRestored()
         Answering(Sub(d) CType(d, frmLogin).btnCancel.PerformClick(), Sub() Form.btnCreateFiles.PerformClick())
         Assert.Equal("", U.strEmail)
         SignIn("ann@example.com", "pw1")
@@ -123,7 +123,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job7_CreateFiles()
+    Public Sub CreateFilesWritesHelperAndClasses()
         CreateFiles(Shop())
         Dim helper As String = Written("Shop_DataBaseHelper.java")
         Assert.Contains("package com.example.shop;", helper)
@@ -137,7 +137,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job7_CreateFilesRefusals()
+    Public Sub CreateFilesRefusals()
         SignIn()
         Assert.Equal("Database not connected", MessageOf(Sub() Form.btnCreateFiles.PerformClick()))
         ChooseDatabase(Shop())
@@ -154,7 +154,7 @@ Public Class JobTests
 
     ' The key column id is shown as _ID; each writer reads the row's value by its position.
     <Fact>
-    Public Sub Job8_IncludeData()
+    Public Sub IncludeData()
         Dim file As String = MakeDb("notes.db", "CREATE TABLE Note(id INTEGER PRIMARY KEY, body TEXT)",
                                     "CREATE TABLE Empty(k INTEGER PRIMARY KEY)", "INSERT INTO Note VALUES(7, 'hello')")
         Form.chkIncludeData.Checked = True
@@ -172,7 +172,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job9_IncludeComments()
+    Public Sub IncludeComments()
         CreateFiles(Shop())
         Assert.Contains("    // DataBase Name", Written("Shop_DataBaseHelper.java"))
         Assert.Contains(" * Class : cls_Person" & Environment.NewLine & " * Created from the database : Shop.db", Written("cls_Person.java"))
@@ -184,14 +184,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_DatabaseVersion()
+    Public Sub DatabaseVersion()
         Form.nudDBVersion.Value = 3
         CreateFiles(Shop())
         Assert.Contains("public static final int DATABASE_VERSION = 3;", Written("Shop_DataBaseHelper.java"))
     End Sub
 
     <Fact>
-    Public Sub Job11_About()
+    Public Sub About()
         Dim text As String = Nothing
         Answering(Sub(d)
                       Dim about As frmAbout = d
@@ -202,7 +202,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job12_ButtonHover()
+    Public Sub ButtonHover()
         Dim raise = Sub(b As Button, name As String, args As EventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {args})
         Dim red = Function(b As Button) CType(b.BackgroundImage, Drawing.Bitmap).GetPixel(0, 0).ToArgb = Drawing.Color.Red.ToArgb
         For Each b In Controls(Form).OfType(Of Button)
